@@ -1,0 +1,298 @@
+Imports System.IO
+Imports System.Drawing.Color
+Imports System.Net
+Imports System.ComponentModel
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents EnglishToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DutchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GermanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FrenchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SwedishToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JapaneseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItalianToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChineseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpanishToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    ''Create new string for the id variable
+    Dim regioidIMG As String
+#Region "UI Elements"
+    'Some Regions for collapsing certain pieces of code. Makes it more readable
+
+    'Translate Code
+
+    Private Sub DutchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        ' Only the chosen language stays checked. Every handler clears all the other items, so a
+        ' new language item must be added to each of them.
+        EnglishToolStripMenuItem.Checked = False
+        DutchToolStripMenuItem.Checked = True
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ' The main form is switched first, then each other form with its own ApplyLocale. A form
+        ' left out of this list keeps showing the previous language.
+        ApplyLocale("nl-NL")
+        About.ApplyLocale("nl-NL")
+        CheckUpdate.ApplyLocale("nl-NL")
+        Complete.ApplyLocale("nl-NL")
+        Donate.ApplyLocale("nl-NL")
+        FileError.ApplyLocale("nl-NL")
+        Help.ApplyLocale("nl-NL")
+    End Sub
+
+    Private Sub ShowTranslateBoxToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        ' ShowDialog is modal, so the main form stays blocked until the Translate dialog closes.
+        Translate.ShowDialog()
+    End Sub
+
+    Private Sub TranslateYourLanguageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        ' Also modal; the main form waits until TranslateIt closes.
+        TranslateIt.ShowDialog()
+    End Sub
+
+    Private Sub GermanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = True
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ApplyLocale("de-DE")
+        About.ApplyLocale("de-DE")
+        CheckUpdate.ApplyLocale("de-DE")
+        Complete.ApplyLocale("de-DE")
+        Donate.ApplyLocale("de-DE")
+        FileError.ApplyLocale("de-DE")
+        Help.ApplyLocale("de-DE")
+    End Sub
+
+    Private Sub FrenchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = True
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ApplyLocale("fr-FR")
+        About.ApplyLocale("fr-FR")
+        CheckUpdate.ApplyLocale("fr-FR")
+        Complete.ApplyLocale("fr-FR")
+        Donate.ApplyLocale("fr-FR")
+        FileError.ApplyLocale("fr-FR")
+        Help.ApplyLocale("fr-FR")
+    End Sub
+
+    Private Sub ItalianToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = True
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ApplyLocale("it-IT")
+        About.ApplyLocale("it-IT")
+        CheckUpdate.ApplyLocale("it-IT")
+        Complete.ApplyLocale("it-IT")
+        Donate.ApplyLocale("it-IT")
+        FileError.ApplyLocale("it-IT")
+        Help.ApplyLocale("it-IT")
+    End Sub
+
+    Private Sub SpanishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = True
+        ApplyLocale("es-ES")
+        About.ApplyLocale("es-ES")
+        CheckUpdate.ApplyLocale("es-ES")
+        Complete.ApplyLocale("es-ES")
+        Donate.ApplyLocale("es-ES")
+        FileError.ApplyLocale("es-ES")
+        Help.ApplyLocale("es-ES")
+    End Sub
+
+    Private Sub JapaneseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = True
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ApplyLocale("ja-JP")
+        About.ApplyLocale("ja-JP")
+        CheckUpdate.ApplyLocale("ja-JP")
+        Complete.ApplyLocale("ja-JP")
+        Donate.ApplyLocale("ja-JP")
+        FileError.ApplyLocale("ja-JP")
+        Help.ApplyLocale("ja-JP")
+    End Sub
+
+    Private Sub ChineseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = False
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = True
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ' "zh-CHT" is the .NET culture name for Traditional Chinese.
+        ApplyLocale("zh-CHT")
+        About.ApplyLocale("zh-CHT")
+        CheckUpdate.ApplyLocale("zh-CHT")
+        Complete.ApplyLocale("zh-CHT")
+        Donate.ApplyLocale("zh-CHT")
+        FileError.ApplyLocale("zh-CHT")
+        Help.ApplyLocale("zh-CHT")
+    End Sub
+
+    Private Sub SwedishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+        DutchToolStripMenuItem.Checked = False
+        GermanToolStripMenuItem.Checked = False
+        FrenchToolStripMenuItem.Checked = False
+        ItalianToolStripMenuItem.Checked = False
+        SwedishToolStripMenuItem.Checked = True
+        JapaneseToolStripMenuItem.Checked = False
+        ChineseToolStripMenuItem.Checked = False
+        EnglishToolStripMenuItem.Checked = False
+        SpanishToolStripMenuItem.Checked = False
+        ApplyLocale("sv-SE")
+        About.ApplyLocale("sv-SE")
+        CheckUpdate.ApplyLocale("sv-SE")
+        Complete.ApplyLocale("sv-SE")
+        Donate.ApplyLocale("sv-SE")
+        FileError.ApplyLocale("sv-SE")
+        Help.ApplyLocale("sv-SE")
+    End Sub
+
+    'Add Scrolling to the TextBoxWbfsOutput
+    Private Sub TextBoxWbfsOutput_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxWbfsOutput.TextChanged
+        ' The caret moves past the last character and ScrollToCaret follows it, so the newest tool
+        ' output stays in view. A zero selection length means no text is highlighted.
+        TextBoxWbfsOutput.SelectionStart = TextBoxWbfsOutput.Text.Length
+        TextBoxWbfsOutput.SelectionLength = 0
+        TextBoxWbfsOutput.ScrollToCaret()
+        ' Each text change also moves keyboard focus to this box.
+        TextBoxWbfsOutput.Focus()
+    End Sub
+
+    'Dowork for BackgroundWorker
+
+    Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+        'Create new booleans to check if the download worked
+        Dim imageResult As Boolean
+        Dim image3DResult As Boolean
+
+        ''Try downloading the cover
+        Dim url As String = Trim("http://art.gametdb.com/wii/cover/" & regioidIMG & "/" & TextBoxGameid.Text & ".png")
+        ' The address is the cover base, then regioidIMG, then the game id and ".png". Trim only
+        ' strips outer spaces, so spaces inside the typed id stay in the address.
+        Try
+            If Not url.ToLower.StartsWith("http://") Then url = "http://" & url
+            Dim WC As New WebClient
+            ' The stream is not disposed here because an image read with Image.FromStream needs
+            ' its stream for as long as the image is shown.
+            Dim MS As New MemoryStream(WC.DownloadData(url))
+            PictureBox2D.Image = Image.FromStream(MS)
+            imageResult = True
+        Catch ex As Exception
+            imageResult = False
+        End Try
+        ''Try downloading the 3Dcover
+        Dim url3D As String = Trim("http://art.gametdb.com/wii/cover3D/" & regioidIMG & "/" & TextBoxGameid.Text & ".png")
+        ' The 3D cover is tried whatever the result of the 2D download, so one picture can load
+        ' while the other fails.
+        Try
+            If Not url3D.ToLower.StartsWith("http://") Then url3D = "http://" & url3D
+            Dim WC As New WebClient
+            Dim MS As New MemoryStream(WC.DownloadData(url3D))
+            PictureBox3D.Image = Image.FromStream(MS)
+            image3DResult = True
+        Catch ex As Exception
+            image3DResult = False
+        End Try
+
+        ''Enable Button6 after both downloads were tried
+        Button6.Enabled = True
+
+    End Sub
+#End Region
+
+
+#Region "Checked Backgound changing Code"
+
+    'AutoScrolling to the last line of the TextBoxOutput.Text 
+    Private Sub TextBoxOutput_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxOutput.TextChanged
+        ' Same auto-scroll as the WBFS output box: the caret goes to the end, nothing is selected,
+        ' and the box scrolls down to it.
+        TextBoxOutput.SelectionStart = TextBoxOutput.Text.Length
+        TextBoxOutput.SelectionLength = 0
+        TextBoxOutput.ScrollToCaret()
+        ' Focus moves here on every change of the output text.
+        TextBoxOutput.Focus()
+    End Sub
+
+    'Autoscrolling for CISO to WBFS
+    Private Sub OutputWbfs2_TextChanged(sender As Object, e As System.EventArgs) Handles OutputWbfs2.TextChanged
+        ' Keeps the latest CISO to WBFS output line visible as text is added.
+        OutputWbfs2.SelectionStart = OutputWbfs2.Text.Length
+        OutputWbfs2.SelectionLength = 0
+        OutputWbfs2.ScrollToCaret()
+        OutputWbfs2.Focus()
+    End Sub
+
+    'Autoscrolling for CISO to ISO
+    Private Sub Outputcisotoiso_TextChanged(sender As Object, e As System.EventArgs) Handles Outputcisotoiso.TextChanged
+        ' Keeps the latest CISO to ISO output line visible as text is added.
+        Outputcisotoiso.SelectionStart = Outputcisotoiso.Text.Length
+        Outputcisotoiso.SelectionLength = 0
+        Outputcisotoiso.ScrollToCaret()
+        Outputcisotoiso.Focus()
+    End Sub
+
+    'AutoScrolling for ISO to CISO
+    Private Sub OutputCisotoIso2_TextChanged(sender As Object, e As System.EventArgs) Handles OutputCisotoIso2.TextChanged
+        ' Keeps the latest ISO to CISO output line visible as text is added.
+        OutputCisotoIso2.SelectionStart = OutputCisotoIso2.Text.Length
+        OutputCisotoIso2.SelectionLength = 0
+        OutputCisotoIso2.ScrollToCaret()
+        OutputCisotoIso2.Focus()
+    End Sub
+
+#End Region
+  
+
+    Private Sub ToolStripStatusLabel1_Click(sender As System.Object, e As System.EventArgs)
+        ' Show is modeless, so the main form stays usable while Donate is open.
+        Donate.Show()
+    End Sub
+
+    Private Delegate Sub delUpdate1()
+    Private Delegate Sub delUpdate2()
+
+End Class

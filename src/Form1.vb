@@ -23,7 +23,11 @@ Partial Public Class Form1
 
     'Translate Code
 
-    Private Sub DutchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Public Sub ApplyLocale(name As String)
+        Localize(Me, name)
+    End Sub
+
+    Private Sub DutchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DutchToolStripMenuItem.Click
         ' Only the chosen language stays checked. Every handler clears all the other items, so a
         ' new language item must be added to each of them.
         EnglishToolStripMenuItem.Checked = False
@@ -46,17 +50,17 @@ Partial Public Class Form1
         Help.ApplyLocale("nl-NL")
     End Sub
 
-    Private Sub ShowTranslateBoxToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowTranslateBoxToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ShowTranslateBoxToolStripMenuItem.Click
         ' ShowDialog is modal, so the main form stays blocked until the Translate dialog closes.
         Translate.ShowDialog()
     End Sub
 
-    Private Sub TranslateYourLanguageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub TranslateYourLanguageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TranslateYourLanguageToolStripMenuItem.Click
         ' Also modal; the main form waits until TranslateIt closes.
         TranslateIt.ShowDialog()
     End Sub
 
-    Private Sub GermanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GermanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GermanToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = True
         FrenchToolStripMenuItem.Checked = False
@@ -75,7 +79,7 @@ Partial Public Class Form1
         Help.ApplyLocale("de-DE")
     End Sub
 
-    Private Sub FrenchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub FrenchToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FrenchToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = True
@@ -94,7 +98,7 @@ Partial Public Class Form1
         Help.ApplyLocale("fr-FR")
     End Sub
 
-    Private Sub ItalianToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ItalianToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ItalianToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = False
@@ -113,7 +117,7 @@ Partial Public Class Form1
         Help.ApplyLocale("it-IT")
     End Sub
 
-    Private Sub SpanishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SpanishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SpanishToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = False
@@ -132,7 +136,7 @@ Partial Public Class Form1
         Help.ApplyLocale("es-ES")
     End Sub
 
-    Private Sub JapaneseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub JapaneseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles JapaneseToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = False
@@ -151,7 +155,7 @@ Partial Public Class Form1
         Help.ApplyLocale("ja-JP")
     End Sub
 
-    Private Sub ChineseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ChineseToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ChineseToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = False
@@ -171,7 +175,7 @@ Partial Public Class Form1
         Help.ApplyLocale("zh-CHT")
     End Sub
 
-    Private Sub SwedishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SwedishToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SwedishToolStripMenuItem.Click
         DutchToolStripMenuItem.Checked = False
         GermanToolStripMenuItem.Checked = False
         FrenchToolStripMenuItem.Checked = False
@@ -203,7 +207,7 @@ Partial Public Class Form1
 
     'Dowork for BackgroundWorker
 
-    Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         'Create new booleans to check if the download worked
         Dim imageResult As Boolean
         Dim image3DResult As Boolean
@@ -287,12 +291,168 @@ Partial Public Class Form1
 #End Region
   
 
-    Private Sub ToolStripStatusLabel1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripStatusLabel1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripStatusLabel1.Click
         ' Show is modeless, so the main form stays usable while Donate is open.
         Donate.Show()
     End Sub
 
     Private Delegate Sub delUpdate1()
     Private Delegate Sub delUpdate2()
+
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        If My.Settings.CheckStatus = CheckState.Checked Then CheckUpdate.Show()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CheckForUpdateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CheckForUpdateToolStripMenuItem.Click
+        CheckUpdate.Show()
+    End Sub
+
+    Private Sub SearchToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles SearchToolStripMenuItem1.Click
+        Help.Show()
+    End Sub
+
+    Private Sub AboutToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem1.Click
+        About.Show()
+    End Sub
+
+#Region "Tools"
+    'Runs a tool on an existing source file without blocking the window. Its output lines reach the box
+    'through delUpdate1; delUpdate2 ends the run: Complete when the tool ends with 0, else FileError
+    Private Sub RunTool(source As String, tool As String, args As String, box As TextBox, bar As ProgressBar)
+        Dim run As New Process With {.StartInfo = New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}}
+        Dim show As DataReceivedEventHandler = Sub(s, line) If line.Data IsNot Nothing Then BeginInvoke(New delUpdate1(Sub() box?.AppendText(line.Data & vbCrLf)))
+        AddHandler run.OutputDataReceived, show
+        AddHandler run.ErrorDataReceived, show
+        Try
+            If Not File.Exists(source) Then Throw New FileNotFoundException(source)
+            run.Start()
+        Catch ex As Exception
+            FileError.Show()
+            Return
+        End Try
+        box?.Clear()
+        If bar IsNot Nothing Then bar.Style = ProgressBarStyle.Marquee
+        run.BeginOutputReadLine()
+        run.BeginErrorReadLine()
+        Task.Run(Sub()
+                     run.WaitForExit()
+                     BeginInvoke(New delUpdate2(Sub()
+                                                    If bar IsNot Nothing Then bar.Style = ProgressBarStyle.Blocks : bar.Value = bar.Maximum
+                                                    If run.ExitCode = 0 Then Complete.Show() Else FileError.Show()
+                                                End Sub))
+                 End Sub)
+    End Sub
+
+    Private Sub ButtonWii_Click(sender As System.Object, e As System.EventArgs) Handles ButtonWii.Click
+        If OpenFileDialogWii.ShowDialog = DialogResult.OK Then TextBoxWii.Text = OpenFileDialogWii.FileName
+    End Sub
+
+    Private Sub ButtonIso_Click(sender As System.Object, e As System.EventArgs) Handles ButtonIso.Click
+        If SaveFileDialogIso.ShowDialog = DialogResult.OK Then TextBoxIso.Text = SaveFileDialogIso.FileName
+    End Sub
+
+    Private Sub ButtonUnscramble_Click(sender As System.Object, e As System.EventArgs) Handles ButtonUnscramble.Click
+        RunTool(TextBoxWii.Text, "unscrambler", $"""{TextBoxWii.Text}"" ""{TextBoxIso.Text}""", TextBoxOutput, ProgressBar1)
+    End Sub
+
+    Private Sub ButtonImgBurn_Click(sender As System.Object, e As System.EventArgs) Handles ButtonImgBurn.Click
+        If OpenFileDialogBurn.ShowDialog = DialogResult.OK Then TextBoxImgBurn.Text = OpenFileDialogBurn.FileName
+    End Sub
+
+    Private Sub ButtonBurn_Click(sender As System.Object, e As System.EventArgs) Handles ButtonBurn.Click
+        RunTool(TextBoxImgBurn.Text, "ImgBurn", $"/MODE WRITE /SRC ""{TextBoxImgBurn.Text}"" /START /CLOSE", Nothing, Nothing)
+    End Sub
+
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
+        If OpenFileDialogIso.ShowDialog = DialogResult.OK Then TextBoxIso2.Text = OpenFileDialogIso.FileName
+    End Sub
+
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
+        If FolderBrowserDialogWbfs.ShowDialog = DialogResult.OK Then TextBoxWbfs.Text = FolderBrowserDialogWbfs.SelectedPath
+    End Sub
+
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
+        RunTool(TextBoxIso2.Text, "wit", $"copy ""{TextBoxIso2.Text}"" --wbfs -o -d ""{TextBoxWbfs.Text}""", TextBoxWbfsOutput, ProgressBar2)
+    End Sub
+
+    Private Sub BrowseWbfs_Click(sender As System.Object, e As System.EventArgs) Handles BrowseWbfs.Click
+        If OpenFileDialogWbfs.ShowDialog = DialogResult.OK Then TextBoxWbfs2.Text = OpenFileDialogWbfs.FileName
+    End Sub
+
+    Private Sub SaveIso2_Click(sender As System.Object, e As System.EventArgs) Handles SaveIso2.Click
+        If SaveFileDialogIso.ShowDialog = DialogResult.OK Then TextBoxIso3.Text = SaveFileDialogIso.FileName
+    End Sub
+
+    Private Sub Convert2_Click(sender As System.Object, e As System.EventArgs) Handles Convert2.Click
+        RunTool(TextBoxWbfs2.Text, "wit", $"copy ""{TextBoxWbfs2.Text}"" ""{TextBoxIso3.Text}"" --iso -o", OutputWbfs2, ProgressBar3)
+    End Sub
+
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
+        If OpenFileDialogCiso.ShowDialog <> DialogResult.OK Then Return
+        TextBoxCiso.Text = OpenFileDialogCiso.FileName
+        TextBoxIso4.Text = Path.ChangeExtension(TextBoxCiso.Text, "iso")
+    End Sub
+
+    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
+        RunTool(TextBoxCiso.Text, "wit", $"copy ""{TextBoxCiso.Text}"" ""{TextBoxIso4.Text}"" --iso -o", Outputcisotoiso, ProgressBar4)
+    End Sub
+
+    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
+        If OpenFileDialogIso.ShowDialog <> DialogResult.OK Then Return
+        TextBoxIso5.Text = OpenFileDialogIso.FileName
+        TextBoxCiso2.Text = Path.ChangeExtension(TextBoxIso5.Text, "ciso")
+    End Sub
+
+    Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
+        RunTool(TextBoxIso5.Text, "wit", $"copy ""{TextBoxIso5.Text}"" ""{TextBoxCiso2.Text}"" --ciso -o", OutputCisotoIso2, ProgressBar5)
+    End Sub
+#End Region
+
+#Region "Game info"
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
+        If OpenFileDialogGameInfo.ShowDialog = DialogResult.OK Then TextBoxSelectIso.Text = OpenFileDialogGameInfo.FileName
+    End Sub
+
+    'Reads the image's header (id at 0, title from 0x20 up to the first zero), then the covers in the background
+    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles Button6.Click
+        If Not File.Exists(TextBoxSelectIso.Text) Then
+            FileError.Show()
+            Return
+        End If
+        Dim header(&H3FF) As Byte
+        Using image As FileStream = File.OpenRead(TextBoxSelectIso.Text)
+            image.Read(header, 0, header.Length)
+        End Using
+        TextBoxGameid.Text = System.Text.Encoding.ASCII.GetString(header, 0, 6)
+        TextBoxGametitle.Text = System.Text.Encoding.UTF8.GetString(header, &H20, Array.IndexOf(header, CByte(0), &H20) - &H20)
+        TextBoxLocation.Text = Path.GetDirectoryName(TextBoxSelectIso.Text)
+        TextBoxSize.Text = Format(FileLen(TextBoxSelectIso.Text) / 1048576, "0.0") & " MB"
+        'The id's 4th letter is the region
+        Select Case Mid(TextBoxGameid.Text, 4, 1)
+            Case "E" : regioidIMG = "US"
+            Case "J" : regioidIMG = "JA"
+            Case "K" : regioidIMG = "KO"
+            Case Else : regioidIMG = "EN"
+        End Select
+        PictureBox2D.Image = Nothing
+        PictureBox3D.Image = Nothing
+        Button6.Enabled = False
+        BackgroundWorker1.RunWorkerAsync()
+    End Sub
+
+    'Saves the shown 2D (Button14) or 3D (Button15) cover as PNG
+    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles Button14.Click, Button15.Click
+        Dim cover As Image = If(sender Is Button14, PictureBox2D, PictureBox3D).Image
+        If cover Is Nothing Then
+            FileError.Show()
+        ElseIf SaveFileDialog1.ShowDialog = DialogResult.OK Then
+            cover.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Png)
+        End If
+    End Sub
+#End Region
 
 End Class

@@ -8,7 +8,8 @@ Public Module Localizer
         Dim resources As New ComponentModel.ComponentResourceManager(form.GetType)
         resources.ApplyResources(form, "$this")
         For Each item In form.GetType.GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
-            If item.DeclaringType.Assembly Is form.GetType.Assembly AndAlso item.GetValue(form) IsNot Nothing Then resources.ApplyResources(item.GetValue(form), item.Name)
+            Dim value = If(item.DeclaringType.Assembly Is form.GetType.Assembly, item.GetValue(form), Nothing)
+            If value IsNot Nothing Then resources.ApplyResources(value, item.Name)
         Next
     End Sub
 End Module

@@ -213,36 +213,38 @@ Partial Public Class Form1
         Dim image3DResult As Boolean
 
         ''Try downloading the cover
-        Dim url As String = Trim("http://art.gametdb.com/wii/cover/" & regioidIMG & "/" & TextBoxGameid.Text & ".png")
+        Dim url As String = Trim("http://art.gametdb.com/wii/cover/" & regioidIMG & "/" & e.Argument & ".png")
         ' The address is the cover base, then regioidIMG, then the game id and ".png". Trim only
         ' strips outer spaces, so spaces inside the typed id stay in the address.
         Try
             If Not url.ToLower.StartsWith("http://") Then url = "http://" & url
-            Dim WC As New WebClient
-            ' The stream is not disposed here because an image read with Image.FromStream needs
-            ' its stream for as long as the image is shown.
-            Dim MS As New MemoryStream(WC.DownloadData(url))
-            PictureBox2D.Image = Image.FromStream(MS)
+            Using WC As New WebClient
+                ' The stream is not disposed here because an image read with Image.FromStream needs
+                ' its stream for as long as the image is shown.
+                Dim MS As New MemoryStream(WC.DownloadData(url))
+                Invoke(New delUpdate1(Sub() PictureBox2D.Image = Image.FromStream(MS)))
+            End Using
             imageResult = True
         Catch ex As Exception
             imageResult = False
         End Try
         ''Try downloading the 3Dcover
-        Dim url3D As String = Trim("http://art.gametdb.com/wii/cover3D/" & regioidIMG & "/" & TextBoxGameid.Text & ".png")
+        Dim url3D As String = Trim("http://art.gametdb.com/wii/cover3D/" & regioidIMG & "/" & e.Argument & ".png")
         ' The 3D cover is tried whatever the result of the 2D download, so one picture can load
         ' while the other fails.
         Try
             If Not url3D.ToLower.StartsWith("http://") Then url3D = "http://" & url3D
-            Dim WC As New WebClient
-            Dim MS As New MemoryStream(WC.DownloadData(url3D))
-            PictureBox3D.Image = Image.FromStream(MS)
+            Using WC As New WebClient
+                Dim MS As New MemoryStream(WC.DownloadData(url3D))
+                Invoke(New delUpdate1(Sub() PictureBox3D.Image = Image.FromStream(MS)))
+            End Using
             image3DResult = True
         Catch ex As Exception
             image3DResult = False
         End Try
 
         ''Enable Button6 after both downloads were tried
-        Button6.Enabled = True
+        Invoke(New delUpdate1(Sub() Button6.Enabled = True))
 
     End Sub
 #End Region
@@ -441,7 +443,7 @@ Partial Public Class Form1
         PictureBox2D.Image = Nothing
         PictureBox3D.Image = Nothing
         Button6.Enabled = False
-        BackgroundWorker1.RunWorkerAsync()
+        BackgroundWorker1.RunWorkerAsync(TextBoxGameid.Text)
     End Sub
 
     'Saves the shown 2D (Button14) or 3D (Button15) cover as PNG

@@ -121,9 +121,13 @@ Public Class Form1Tests
         PutCover(site, "cover", "EN", "RTSP01")
         PutCover(site, "cover3D", "EN", "RTSP01")
         main.TextBoxSelectIso.Text = MakeImage("RTSP01")
+        'The worker hands the covers and Button6 back to the window's own thread
+        Dim enabledOn As Threading.Thread = Nothing
+        AddHandler main.Button6.EnabledChanged, Sub() If main.Button6.Enabled Then enabledOn = Threading.Thread.CurrentThread
         Click(main.Button6)
         Assert.Equal({"RTSP01", "Test Game", IO.Path.GetDirectoryName(main.TextBoxSelectIso.Text), Format(2, "0.0") & " MB"}, {main.TextBoxGameid.Text, main.TextBoxGametitle.Text, main.TextBoxLocation.Text, main.TextBoxSize.Text})
-        WaitFor(Function() main.Button6.Enabled)
+        WaitFor(Function() enabledOn IsNot Nothing)
+        Assert.Same(Threading.Thread.CurrentThread, enabledOn)
         Assert.NotNull(main.PictureBox2D.Image)
         Assert.NotNull(main.PictureBox3D.Image)
         main.SaveFileDialog1.FileName = IO.Path.Combine(site, "saved.png")

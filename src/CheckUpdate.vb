@@ -18,9 +18,11 @@ Public Class CheckUpdate
     Private Sub CheckUpdate_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim resources As New ComponentModel.ComponentResourceManager(GetType(CheckUpdate))
         Try
-            Dim newer As Boolean = New Version(New Net.WebClient().DownloadString(My.Settings.UpdateUrl).Trim) > My.Application.Info.Version
-            PictureBox1.Image = If(newer, My.Resources.Rood, My.Resources.Groen)
-            Label1.Text = resources.GetString(If(newer, "Rood", "Groen"))
+            Using WC As New Net.WebClient
+                Dim newer As Boolean = New Version(WC.DownloadString(My.Settings.UpdateUrl).Trim) > My.Application.Info.Version
+                PictureBox1.Image = If(newer, My.Resources.Rood, My.Resources.Groen)
+                Label1.Text = resources.GetString(If(newer, "Rood", "Groen"))
+            End Using
         Catch ex As Exception
             Label1.Text = resources.GetString("Failed")
         End Try
